@@ -18,7 +18,7 @@ Friend Class DialogAnswer
     ''' <summary>
     ''' 応答したダイアログのメッセージ
     ''' </summary>
-    Friend ReadOnly Texts As New List(Of String)
+    Friend ReadOnly lstTexts As New List(Of String)
 
     ''' <summary>
     ''' ダイアログを探すタイマー
@@ -48,11 +48,11 @@ Friend Class DialogAnswer
             Dim objText As FieldInfo = objForm.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
             Dim objOwner As FieldInfo = objForm.GetType().GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic)
             If objText IsNot Nothing Then
-                Texts.Add(objText.GetValue(objForm))
+                lstTexts.Add(objText.GetValue(objForm))
             ElseIf objOwner IsNot Nothing Then
                 CType(objOwner.GetValue(objForm), FolderBrowserDialog).SelectedPath = strFolder
             Else
-                Texts.Add(String.Join(vbLf, objForm.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
+                lstTexts.Add(String.Join(vbLf, objForm.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
             End If
 
             Dim bolOK As Boolean = objAnswers.Count = 0 OrElse objAnswers.Dequeue()

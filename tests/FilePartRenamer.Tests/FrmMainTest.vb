@@ -1,5 +1,3 @@
-Imports Microsoft.VisualBasic.ApplicationServices
-
 ''' <summary>
 ''' メイン画面を、利用者と同じ操作で確認します。
 ''' </summary>
@@ -22,7 +20,7 @@ Public Class FrmMainTest
     Public Sub New()
         Directory.CreateDirectory(strFolder)
         Dim objApp As New Global.FilePartRenamer.My.MyApplication
-        Dim objType As Type = GetType(WindowsFormsApplicationBase)
+        Dim objType As Type = GetType(Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase)
         objType.GetMethod("OnCreateMainForm", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(objApp, Nothing)
         objMain = objType.GetProperty("MainForm", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(objApp, Nothing)
         objMain.Show()
@@ -73,7 +71,7 @@ Public Class FrmMainTest
     Private Shared Function Click(ByVal objButton As Button, ByVal ParamArray bolAnswers() As Boolean) As List(Of String)
         Using objAnswer As New DialogAnswer("", bolAnswers)
             objButton.PerformClick()
-            Return objAnswer.Texts
+            Return objAnswer.lstTexts
         End Using
     End Function
 
@@ -246,7 +244,7 @@ Public Class FrmMainTest
     Public Sub InfoPicture_OpensInfoWithNameAndVersion()
         Using objAnswer As New DialogAnswer("", True)
             GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(objMain.PicInfo, {EventArgs.Empty})
-            Dim strText As String = objAnswer.Texts.Single()
+            Dim strText As String = objAnswer.lstTexts.Single()
             Assert.Contains("FilePartRenamer", strText)
             Assert.Contains(GetType(FrmMain).Assembly.GetName().Version.ToString(), strText)
         End Using
