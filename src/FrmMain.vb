@@ -318,6 +318,12 @@ Public Class FrmMain
 
                     'パス部分って作ったほうがいいですよね？
                     strPath = TxtFolderPath.Text
+                    'パスが空ならば処理を中断する
+                    If strPath = "" Then
+                        MsgBox("フォルダパスを入力してください。", MsgBoxStyle.Exclamation, "エラー")
+                        TxtFolderPath.Focus()
+                        Exit Sub
+                    End If
                     '文字列の末部分が￥でなければ結合
                     If strPath.Substring(strPath.Length - 1, 1) <> "\" Then
                         strPath = strPath + "\"

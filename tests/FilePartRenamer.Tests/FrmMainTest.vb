@@ -184,7 +184,7 @@ Public Class FrmMainTest
     End Sub
 
     <Fact>
-    Public Sub Run_StopsWithMessageAtTakenNameOrMissingFile()
+    Public Sub Run_StopsWithMessageAtTakenNameMissingFileOrEmptyPath()
         ShowFiles("a1.txt", "b1.txt")
         objMain.CmbKubun.SelectedIndex = 2
         objMain.TxtDelPlace.Text = "1"
@@ -199,6 +199,9 @@ Public Class FrmMainTest
         ShowFiles("c1.txt")
         File.Delete(Path.Combine(strFolder, "c1.txt"))
         Assert.Contains("c1.txt が見つかりません。", Click(objMain.BtnRun, True, True).Last())
+
+        objMain.BtnClearPath.PerformClick()
+        Assert.Equal("フォルダパスを入力してください。", Click(objMain.BtnRun, True, True).Last())
     End Sub
 
     <Fact>
