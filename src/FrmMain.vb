@@ -49,7 +49,7 @@ Public Class FrmMain
         If strPath <> "" Then
             TxtFolderPath.Text = strPath
 
-            Dim bolRet As Boolean = SetList(strPath)
+            SetList(strPath)
 
             'テキスト対象を空に戻す
             LstResult.Items.Clear()
